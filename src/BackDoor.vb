@@ -88,7 +88,7 @@ Public Class BackDoor
         regionSelection.Start()
     End Sub
 
-    Private Sub AlterLocaleComplete(ByVal sender As MiniCD.IApplicationState, ByVal e As MiniCD.StateMachineEventArgs)
+    Private Sub AlterLocaleComplete(ByVal sender As IApplicationState, ByVal e As StateMachineEventArgs)
         RemoveHandler regionSelection.OnNext, AddressOf AlterLocaleComplete
         RemoveHandler regionSelection.OnError, AddressOf AlterLocaleFailed
         RemoveHandler regionSelection.OnToolNotFound, AddressOf AlterLocaleFailed
@@ -97,7 +97,7 @@ Public Class BackDoor
         Me.Show()
     End Sub
 
-    Private Sub AlterLocaleFailed(ByVal sender As MiniCD.IApplicationState, ByVal e As MiniCD.StateMachineEventArgs)
+    Private Sub AlterLocaleFailed(ByVal sender As IApplicationState, ByVal e As StateMachineEventArgs)
         RemoveHandler regionSelection.OnNext, AddressOf AlterLocaleComplete
         RemoveHandler regionSelection.OnError, AddressOf AlterLocaleFailed
         RemoveHandler regionSelection.OnToolNotFound, AddressOf AlterLocaleFailed

@@ -7,11 +7,11 @@ Public Class DloadWrapper
     ' RunAlice downloads the image to the device.
     ' It takes two arguments. The first argument is the serial port number.
     ' The second is the full path to the encoded image file.
-    Private Declare Function RunAlice Lib "DLoad.dll" (ByVal serialPortNumber As Integer, ByRef pFile As String) As Integer
+    Private Declare Function RunAlice Lib "DLoad.dll" (ByVal serialPortNumber As Integer, ByVal pFile As String) As Integer
 
     ' Optional logging.  SetLogFile sets the location of the log file.
     ' It takes only one argument: Path to the logfile.
-    Public Declare Function SetLogFile Lib "DLoad.dll" (ByRef pFile As String) As Integer
+    Public Declare Function SetLogFile Lib "DLoad.dll" (ByVal pFile As String) As Integer
 
     Public Function PerformUpgrade(ByVal portNumber As Integer, ByVal pfile As String) As ULong Implements IDload.PerformUpgrade
         ' There is one log file per day of the year, for example Temp\Logfile45.txt on day 45. The

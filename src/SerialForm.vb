@@ -18,8 +18,13 @@ Public Class SerialForm
     btnSerialContinue.Text = My.Resources.btnContinue
     ' Stays disabled until text is typed; txtSerialNumber_TextChanged switches it.
     btnSerialContinue.Enabled = False
-    ' Runs inside Load, so the service call and any dialog come before the form is first shown.
-    CheckInternet()
+  End Sub
+  ''' <summary>
+  ''' Checks the licence each time the screen is shown, once it is on screen, so that a refusal can
+  ''' hide it again.
+  ''' </summary>
+  Private Sub FormShown(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.VisibleChanged
+    If Me.Visible Then BeginInvoke(New MethodInvoker(AddressOf CheckInternet))
   End Sub
   Private Sub CheckInternet()
     Try

@@ -44,10 +44,12 @@ Public Class ToolUpgrader
 
         Else
 
-            ' Retry calls StartUpgrade again recursively. Cancel ends here without raising any
-            ' event.
+            ' Retry calls StartUpgrade again recursively. Cancel raises OnError, which leads back
+            ' to step 3.
             If MessageBox.Show(My.Resources.ServerConnectionFailed, My.Resources.ServerConnectionFailed, MessageBoxButtons.RetryCancel, MessageBoxIcon.Exclamation) = DialogResult.Retry Then
                 StartUpgrade()
+            Else
+                RaiseError(Me, New StateMachineEventArgs With {.StateEvent = StateEvent.OnError.ToString})
             End If
         End If
     End Sub

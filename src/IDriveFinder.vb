@@ -1,0 +1,4 @@
+Public Interface IDriveFinder
+    Function Found() As Boolean
+    Function GetToolDriveLetter() As String
+End Interface

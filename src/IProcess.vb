@@ -1,0 +1,3 @@
+Public Interface IProcess
+    Sub Start(ByVal _file As String)
+End Interface
