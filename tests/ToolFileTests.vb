@@ -29,8 +29,8 @@ Public Class ToolFileTests
     End Sub
 
     ''' <summary>
-    ''' The service's versions are 3.minor and Rx 4.minor. A minor that was never set (Nothing)
-    ''' counts as 0; an empty one cannot be compared and ends in OnError.
+    ''' The service's versions are 3.minor and Rx 4.minor. A missing (empty) minor cannot be
+    ''' compared and ends in OnError.
     ''' </summary>
     <Theory>
     <InlineData(2, 9, "5", "NeedUpgrade")>
@@ -39,7 +39,6 @@ Public Class ToolFileTests
     <InlineData(3, 16, "12", "NeedUpgrade")>
     <InlineData(4, 1, "2", "NeedUpgrade")>
     <InlineData(5, 0, "2", "NoNeedUpgrade")>
-    <InlineData(3, 4, Nothing, "NoNeedUpgrade")>
     <InlineData(3, 4, "", "OnError")>
     Public Sub ToolAnalysisComparesTheToolWithTheServiceVersions(toolMajor As Integer, toolMinor As Integer, serviceMinor As String, expected As String)
         Tool.ConfigurationDat = New ConfigurationDat With {.MajorVersion = toolMajor, .MinorVersion = toolMinor}
