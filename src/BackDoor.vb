@@ -131,7 +131,13 @@ Public Class BackDoor
 
         'get path to default firmware folder
         Dim Path As String = CStr(Microsoft.Win32.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\App Paths\OPTAC" & _
-                    " Tool Configuration.exe", "", "Key Does not exist")).Replace("OPTAC Tool Configuration.exe", "")
+                    " Tool Configuration.exe", "", Nothing))
+        ' With no such key or value there is no firmware folder, so nothing is written.
+        If Path Is Nothing Then
+            MsgBox(My.Resources.UpgradeFailed)
+            Exit Sub
+        End If
+        Path = Path.Replace("OPTAC Tool Configuration.exe", "")
 
         ' Set before Start so the upgrader runs with the chosen controller generation.
         ApplicationState.ControllerType = ver

@@ -90,9 +90,8 @@ Public Class OptacDriveFinder
             Next
         End Using
 
-        ' With no partitions the loop never runs, so this returns True while the drive letter
-        ' stays empty.
-        Return True
+        ' With no partitions the loop never runs and no drive letter was found.
+        Return False
 
     End Function
 End Class

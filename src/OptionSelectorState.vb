@@ -24,6 +24,6 @@ Public Class OptionSelectorState
         RemoveHandler OptionsSelector.OnCancelRequested, AddressOf Me.OnCancelRequested
         RemoveHandler OptionsSelector.OnNextRequested, AddressOf Me.OnNextRequested
         OptionsSelector.Hide()
-        RaiseCancel(Me, Nothing)
+        RaiseNext(Me, New StateMachineEventArgs With {.StateEvent = StateEvent.OnNext.ToString})
     End Sub
 End Class

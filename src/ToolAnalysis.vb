@@ -25,17 +25,19 @@ Public Class ToolAnalysis
         Dim applicationRxWm As String = ApplicationState.RxMinorVersion
         Dim toolW As Byte = Tool.ConfigurationDat.MinorVersion
 
-        ' Example: minor version 16 gives Hex "10", read back as 10; 21 becomes 15.
-        If (toolW > 10) Then
-            'BugFix for issue #19   -----------------------------------------------------
-            'There is an issue with TPMS firmware and the counting progress of Minor version field.
-            'After we choose the firmware version "F" or "G", the system will stop counting
-            'the version using the decimal representation but use the Hexadecimal representation
-            'instead.
-            toolW = CInt(Hex(toolW))
-        End If
-
         Try
+            ' Example: minor version 16 gives Hex "10", read back as 10; 21 becomes 15. A minor
+            ' version whose hex has a letter (11 to 15, 26 to 31, ...) cannot be read back and ends
+            ' in OnError.
+            If (toolW > 10) Then
+                'BugFix for issue #19   -----------------------------------------------------
+                'There is an issue with TPMS firmware and the counting progress of Minor version field.
+                'After we choose the firmware version "F" or "G", the system will stop counting
+                'the version using the decimal representation but use the Hexadecimal representation
+                'instead.
+                toolW = CInt(Hex(toolW))
+            End If
+
             If (Tool.ConfigurationDat.MajorVersion < 4) Then
                 'tool version is less than 4.A so it proably needs upgrade and
                 'must be a cd/ce controlled tool.

@@ -1,7 +1,8 @@
 Imports Xunit
 
 ''' <summary>
-''' The tool jobs against the stand-in hosts: the disk finder, format through FormatTool.bat, DLoad.
+''' The tool jobs against the stand-in hosts: the disk finder, format through FormatTool.bat, DLoad,
+''' and the upgrade's refusals.
 ''' </summary>
 Public Class HostTests
 
@@ -79,6 +80,46 @@ Public Class HostTests
 
         Assert.Equal("OnNext", raised)
         Assert.Equal("S0 image", IO.File.ReadAllText("COM3/optac.mot"))
+    End Sub
+
+    <Fact>
+    Public Sub UpgradeEndsInErrorWhenTheServiceGivesNoIdAndTheUserCancels()
+        Tool.ConfigurationDat = New ConfigurationDat With {.MajorVersion = 3, .MinorVersion = 4}
+        Dim raised As String = Nothing
+        Dim upgrader As New ToolUpgrader
+        AddHandler upgrader.OnError, Sub(sender, e) raised = e.StateEvent
+
+        Using service As New StandInServiceScope(), answerer As New ModalAnswerer(DialogResult.Cancel)
+            upgrader.Start()
+            Assert.Equal({Global.MiniCD.My.Resources.ServerConnectionFailed}, answerer.Texts)
+        End Using
+
+        Assert.Equal("OnError", raised)
+    End Sub
+
+    ''' <summary>
+    ''' The service screen reads the firmware folder from the registry; without it nothing is written.
+    ''' </summary>
+    <Fact>
+    Public Sub ServiceScreenRestoreWritesNothingWithoutTheFirmwareFolder()
+        Const key As String = "SOFTWARE\Microsoft\Windows\CurrentVersion\App Paths\OPTAC Tool Configuration.exe"
+        Dim kept As Object = Microsoft.Win32.Registry.GetValue("HKEY_LOCAL_MACHINE\" & key, "", Nothing)
+        Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree(key, False)
+        Dim log As String = IO.Path.Combine(IO.Path.GetTempPath(), "Logfile" & Now.DayOfYear & ".txt")
+        Dim logged As Integer = If(IO.File.Exists(log), IO.File.ReadLines(log).Count(), 0)
+        Dim screen As New BackDoor
+        screen.Show()
+        Try
+            Using answerer As New ModalAnswerer(DialogResult.OK)
+                screen.btnUpgrade3x.PerformClick()
+                Assert.Equal({Global.MiniCD.My.Resources.UpgradeFailed}, answerer.Texts)
+            End Using
+            Assert.True(screen.Visible)
+            Assert.Equal(logged, If(IO.File.Exists(log), IO.File.ReadLines(log).Count(), 0))
+        Finally
+            screen.Hide()
+            If kept IsNot Nothing Then Microsoft.Win32.Registry.SetValue("HKEY_LOCAL_MACHINE\" & key, "", kept)
+        End Try
     End Sub
 
     <Fact>

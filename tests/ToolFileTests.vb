@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The tool's files: configuration.dat through the region screen, the version check of
-''' ToolAnalysis, and settings.dat.
+''' ToolAnalysis, and settings.dat, also through the options screen.
 ''' </summary>
 Public Class ToolFileTests
 
@@ -55,6 +55,43 @@ Public Class ToolFileTests
 
         Assert.Equal(expected, raised)
         Assert.Equal(If(toolMajor < 4, 0, 1), ApplicationState.ControllerType)
+    End Sub
+
+    <Fact>
+    Public Sub ToolAnalysisEndsInErrorForAMinorVersionWithAHexLetter()
+        Tool.ConfigurationDat = New ConfigurationDat With {.MajorVersion = 3, .MinorVersion = 11}
+        ApplicationState.MajorVersion = "3"
+        ApplicationState.MinorVersion = "5"
+
+        Dim raised As String = Nothing
+        Dim analysis As New ToolAnalysis()
+        AddHandler analysis.OnError, Sub(s, e) raised = e.StateEvent
+        analysis.Start()
+
+        Assert.Equal("OnError", raised)
+        Assert.False(waiterForm.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub OptionsScreenWritesTheChosenSettingsAndMovesOn()
+        StandInTool.Plug(3, 4, RegionConfiguration.FRANCE)
+        Tool = New TorvoVial("E:")
+        Dim raised As String = Nothing
+        Dim state As New OptionSelectorState()
+        AddHandler state.OnNext, Sub(s, e) raised = e.StateEvent
+        state.Start()
+        Dim form As OptionsSelector = Global.MiniCD.My.MyProject.Forms.OptionsSelector
+        ' The list leaves out code 1, so its second item is "Events and faults", code 3.
+        form.optionList.SetItemChecked(1, True)
+        Using answerer As New ModalAnswerer(DialogResult.OK)
+            form.btnNext.PerformClick()
+            Assert.Equal({Global.MiniCD.My.Resources.UpdateSuccessful}, answerer.Texts)
+        End Using
+
+        Assert.Equal("OnNext", raised)
+        Dim written() As Byte = IO.File.ReadAllBytes(IO.Path.Combine(StandInTool.Folder, "E:", "settings.dat"))
+        Assert.Equal(New Byte() {1, 3, 0}, written.Take(3).ToArray())
+        Global.MiniCD.My.MyProject.Forms.OptionsSelector = Nothing
     End Sub
 
     <Theory>
