@@ -121,7 +121,7 @@ Public Class BackDoor
         RestoreFirmware("Rxoptac.mot", 1)
     End Sub
 
-    Private Sub RestoreFirmware(ByVal fileName As String, ByVal ver As Integer)
+    Private Sub RestoreFirmware(ByVal fileName As String, ByVal controllerType As Integer)
         Threading.Thread.Sleep(2000)
 
         toolUpgrader = New ToolUpgrader()
@@ -140,7 +140,7 @@ Public Class BackDoor
         Path = Path.Replace("OPTAC Tool Configuration.exe", "")
 
         ' Set before Start so the upgrader runs with the chosen controller generation.
-        ApplicationState.ControllerType = ver
+        ApplicationState.ControllerType = controllerType
 
         Me.Hide()
         ' Removing the exe name keeps the trailing separator, e.g. C:\Tools\OPTAC Tool

@@ -11,13 +11,13 @@ Public Class FormatFileHandler
 
         ' Piping "y" answers the confirmation prompt of format so it runs unattended. /X forces a
         ' dismount and /Q does a quick format.
-        Dim ahtcontent As String = "echo y|format " & driveLetter & " /FS:" & My.Settings.FILE_SYSTEM & " /V:" & My.Settings.VOLUME_NAME & " /A:" & My.Settings.ALLOCATION_UNIT_SIZE & " /X /Q"
+        Dim batchContent As String = "echo y|format " & driveLetter & " /FS:" & My.Settings.FILE_SYSTEM & " /V:" & My.Settings.VOLUME_NAME & " /A:" & My.Settings.ALLOCATION_UNIT_SIZE & " /X /Q"
         Dim tempFolder As String = My.Computer.FileSystem.SpecialDirectories.Temp
         Dim fileName As String = tempFolder & "\FormatTool.bat"
 
         Try
             ' This overwrites any FormatTool.bat already in the temp folder.
-            IO.File.WriteAllText(fileName, ahtcontent)
+            IO.File.WriteAllText(fileName, batchContent)
         Catch ex As Exception
             TraceLogger.LogError("Cannot write " & fileName & " into the " & tempFolder & " folder. Please check permissions.", ex)
             Return ""

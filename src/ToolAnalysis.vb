@@ -19,23 +19,23 @@ Public Class ToolAnalysis
         mre.Reset()
         waiterThread.Start()
 
-        Dim applicationCd As String = ApplicationState.MajorVersion
-        Dim applicationCm As String = ApplicationState.MinorVersion
-        Dim applicationRxWd As String = ApplicationState.RxMajorVersion
-        Dim applicationRxWm As String = ApplicationState.RxMinorVersion
-        Dim toolW As Byte = Tool.ConfigurationDat.MinorVersion
+        Dim latestMajorVersion As String = ApplicationState.MajorVersion
+        Dim latestMinorVersion As String = ApplicationState.MinorVersion
+        Dim latestRxMajorVersion As String = ApplicationState.RxMajorVersion
+        Dim latestRxMinorVersion As String = ApplicationState.RxMinorVersion
+        Dim toolMinorVersion As Byte = Tool.ConfigurationDat.MinorVersion
 
         Try
             ' Example: minor version 16 gives Hex "10", read back as 10; 21 becomes 15. A minor
             ' version whose hex has a letter (11 to 15, 26 to 31, ...) cannot be read back and ends
             ' in OnError.
-            If (toolW > 10) Then
+            If (toolMinorVersion > 10) Then
                 'BugFix for issue #19   -----------------------------------------------------
                 'There is an issue with TPMS firmware and the counting progress of Minor version field.
                 'After we choose the firmware version "F" or "G", the system will stop counting
                 'the version using the decimal representation but use the Hexadecimal representation
                 'instead.
-                toolW = CInt(Hex(toolW))
+                toolMinorVersion = CInt(Hex(toolMinorVersion))
             End If
 
             If (Tool.ConfigurationDat.MajorVersion < 4) Then
@@ -44,8 +44,8 @@ Public Class ToolAnalysis
                 ApplicationState.ControllerType = 0
                 ' Minor versions are compared only when the major versions are equal. Example:
                 ' tool 3.5 against application 3.4 needs no upgrade.
-                If ((Tool.ConfigurationDat.MajorVersion > applicationCd)) Or _
-                   ((Tool.ConfigurationDat.MajorVersion = applicationCd) And (toolW >= applicationCm)) Then
+                If ((Tool.ConfigurationDat.MajorVersion > latestMajorVersion)) Or _
+                   ((Tool.ConfigurationDat.MajorVersion = latestMajorVersion) And (toolMinorVersion >= latestMinorVersion)) Then
                     'tool has the latest or a newest version (dev purposes)
                     RaiseNext(Me, New StateMachineEventArgs() With {.StateEvent = ToolAnalysisCustomEvents.NoNeedUpgrade.ToString()})
                 Else
@@ -56,8 +56,8 @@ Public Class ToolAnalysis
                 'tool version is greater than 4.A so it proably needs upgrade and must be 
                 'a rcd/rce controlled tool.
                 ApplicationState.ControllerType = 1
-                If ((Tool.ConfigurationDat.MajorVersion > applicationRxWd)) Or _
-                   ((Tool.ConfigurationDat.MajorVersion = applicationRxWd) And (toolW >= applicationRxWm)) Then
+                If ((Tool.ConfigurationDat.MajorVersion > latestRxMajorVersion)) Or _
+                   ((Tool.ConfigurationDat.MajorVersion = latestRxMajorVersion) And (toolMinorVersion >= latestRxMinorVersion)) Then
                     'tool has the latest or a newest version (dev purposes)
                     RaiseNext(Me, New StateMachineEventArgs() With {.StateEvent = ToolAnalysisCustomEvents.NoNeedUpgrade.ToString()})
                 Else
@@ -71,9 +71,9 @@ Public Class ToolAnalysis
         Finally
             ' Finally always runs, so the form closes on success and on error. Close goes through
             ' Invoke so it runs on the thread that owns the form.
-            Dim sfa As MiniCD.closeForm
-            sfa = AddressOf waiterForm.Close
-            waiterForm.Invoke(sfa)
+            Dim closeForm As MiniCD.closeForm
+            closeForm = AddressOf waiterForm.Close
+            waiterForm.Invoke(closeForm)
 
             mre.Set()
             ' Start returns only after the waiter thread has ended.

@@ -23,12 +23,12 @@ Public Class ToolUpgrader
     End Function
 
     Public Sub StartUpgrade()
-        Dim m_serverInterface As New Licencing() ' NO NEED TO PASS ANYTHING TO ITS CONSTRUCTOR.... IT TAKES CARE OF INIT ITSELF.
+        Dim licencing As New Licencing() ' NO NEED TO PASS ANYTHING TO ITS CONSTRUCTOR.... IT TAKES CARE OF INIT ITSELF.
         Dim firmWareVersion As String = GetFirmwareVersion()
 
         Try
             ' -1 marks a failed service call. Only a positive id lets the upgrade begin.
-            UpgradeId = m_serverInterface.StartUpgrade(firmWareVersion)
+            UpgradeId = licencing.StartUpgrade(firmWareVersion)
         Catch ex As Exception
             UpgradeId = -1
             TraceLogger.LogError("Error Getting Id from service to start upgrade", ex)
@@ -63,10 +63,10 @@ Public Class ToolUpgrader
         dloadWrapper = New DloadWrapper
         ' The waiting dialog runs modally on its own thread, so this thread can block in the
         ' upgrade loop.
-        Dim t As Threading.Thread = New Threading.Thread(AddressOf New WaitingFormState("toolUpgrader").ShowDialog)
+        Dim waiterThread As Threading.Thread = New Threading.Thread(AddressOf New WaitingFormState("toolUpgrader").ShowDialog)
 
         mre.Reset()
-        t.Start()
+        waiterThread.Start()
         Try
             ' At most 9 attempts, numbered 1 to 9 and passed to PerformUpgrade. A return of 0
             ' means success and stops the loop.
@@ -78,10 +78,10 @@ Public Class ToolUpgrader
                 End If
             End While
         Catch ex As Exception
-            Dim m_serverInterface As New Licencing
+            Dim licencing As New Licencing
             ' Holds the code from the last completed attempt, or 0 if the first attempt threw.
             Dim err As String = "Upgrade failed with error: " & CType(storWareLastError, DLoadErrorCode).ToString
-            m_serverInterface.UpgradeFailed(err)
+            licencing.UpgradeFailed(err)
             TraceLogger.LogError(err, ex)
 
             'UPGRADE FAILED.. LOG THE RESULT.. AND NOTIFY USER IF NECESSARY
@@ -94,18 +94,18 @@ Public Class ToolUpgrader
         Finally
             ' waiterForm belongs to the dialog thread, so Close is marshalled with Invoke. Join
             ' then waits for that thread to end.
-            Dim d As New closeForm(AddressOf waiterForm.Close)
-            waiterForm.Invoke(d)
+            Dim closeForm As New closeForm(AddressOf waiterForm.Close)
+            waiterForm.Invoke(closeForm)
             mre.Set()
-            t.Join()
+            waiterThread.Join()
         End Try
 
         ' All 9 attempts returned non-zero. This is reported to the server like a thrown failure,
         ' and OnError leads back to step 3.
         If Not finishedUpgrade Then
-            Dim m_serverInterface As New Licencing
+            Dim licencing As New Licencing
             Dim err As String = "Upgrade failed with error: " & CType(storWareLastError, DLoadErrorCode).ToString
-            m_serverInterface.UpgradeFailed(err)
+            licencing.UpgradeFailed(err)
             MsgBox(My.Resources.UpgradeFailed)
             TraceLogger.LogError(err, Nothing)
             RaiseError(Me, New StateMachineEventArgs With {.StateEvent = StateEvent.OnError.ToString})
