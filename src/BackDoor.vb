@@ -114,7 +114,7 @@ Public Class BackDoor
     Private Sub btnUpgrade3x_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpgrade3x.Click
         ' The second argument becomes ApplicationState.ControllerType: 0 for this file, 1 for the
         ' 4x file.
-        RestoreFirmware("optac.mot", 0)
+        RestoreFirmware("optac.mot", ControllerTypes.Wolf)
     End Sub
 
     Private Sub btnUpgrade4x_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpgrade4x.Click

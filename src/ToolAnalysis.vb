@@ -41,7 +41,7 @@ Public Class ToolAnalysis
             If (Tool.ConfigurationDat.MajorVersion < 4) Then
                 'tool version is less than 4.A so it proably needs upgrade and
                 'must be a cd/ce controlled tool.
-                ApplicationState.ControllerType = 0
+                ApplicationState.ControllerType = ControllerTypes.Wolf
                 ' Minor versions are compared only when the major versions are equal. Example:
                 ' tool 3.5 against application 3.4 needs no upgrade.
                 If ((Tool.ConfigurationDat.MajorVersion > latestMajorVersion)) Or _

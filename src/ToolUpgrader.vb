@@ -36,7 +36,7 @@ Public Class ToolUpgrader
 
         If UpgradeId > 0 Then
             ' Both firmware files are read from the temp folder.
-            If ControllerType = 0 Then
+            If ControllerType = ControllerTypes.Wolf Then
                 Start(IO.Path.GetTempPath() + "optac.mot")
             Else
                 Start(IO.Path.GetTempPath() + "Rxoptac.mot")
@@ -73,7 +73,7 @@ Public Class ToolUpgrader
             While (numberOfRetries < 9) And Not finishedUpgrade
                 numberOfRetries = numberOfRetries + 1
                 storWareLastError = dloadWrapper.PerformUpgrade(numberOfRetries, _filename)
-                If storWareLastError = 0 Then
+                If storWareLastError = DLoadErrorCode.Success Then
                     finishedUpgrade = True
                 End If
             End While
