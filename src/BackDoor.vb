@@ -35,11 +35,9 @@ Public Class BackDoor
     Private Sub btnFormat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFormat.Click
         Using warn As New WarningForm
             warn.ShowDialog()
-            Dim retValue As Integer
-            retValue = warn.RetValue
             ' Only a return value of 1 goes ahead, so closing the warning any other way leaves the
             ' drive untouched.
-            If retValue = 1 Then
+            If warn.RetValue = 1 Then
                 Me.Hide()
                 toolFormatter = New ToolFormatter(MiniCD.DriveFinder, New FormatFileHandler(), New FormatProcess)
                 AddHandler toolFormatter.OnNext, AddressOf FormatComplete

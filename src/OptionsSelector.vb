@@ -110,7 +110,7 @@ Public Class OptionsSelector
         For Each option_select In Me.optionList.Items
             ' Every listed item must have a Code in Tool.Settings, otherwise Find returns Nothing
             ' and this line throws.
-            Tool.Settings.Find(Function(x) x.Code = option_select.Code).IsSelected = CBool(option_select.IsSelected)
+            Tool.Settings.Find(Function(x) x.Code = option_select.Code).IsSelected = option_select.IsSelected
         Next
 
         'Se buscan otra vez los drives por si se ha desconectado mientras

@@ -7,9 +7,8 @@ Public Class ToolUpgrader
         ' Without the configuration data no firmware version can be sent, so the exception
         ' propagates out of Start.
         If Tool.ConfigurationDat Is Nothing Then
-            Dim exc As New Exception("configuration.dat has not been read")
             TraceLogger.LogError("configuration.dat has not been read", New Exception)
-            Throw exc
+            Throw New Exception("configuration.dat has not been read")
         End If
 
 
